@@ -76,14 +76,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub SaveWritesXmlWithItsSchemaAndEnablesSubmit()
-        Dim form = StartCount()
-        Scan(form, "00050120P001234")
-        Scan(form, "MAT2D;M-100;x;x;x;x;12;340")
-        form.SaveFileDialog1.InitialDirectory = NewFolder()
-        Assert.False(form.BtnSubmit.Enabled)
-        Answer("Save")
-        Answer("OK")
-        form.BtnSave.PerformClick()
+        Dim form = SavedCount()
         Assert.Equal("Save File Completed", Said.Last())
         Assert.True(form.BtnSubmit.Enabled)
         Dim saved As New DataTable

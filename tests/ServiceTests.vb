@@ -13,17 +13,6 @@ Public Class ServiceTests
         form.Close()
     End Sub
 
-    Private Function SavedCount() As CS_CheckStock_MC3100_WCF.Form1
-        Dim form = StartCount()
-        Scan(form, "00050120P001234")
-        Scan(form, "MAT2D;M-100;x;x;x;x;12;340")
-        form.SaveFileDialog1.InitialDirectory = NewFolder()
-        Answer("Save")
-        Answer("OK")
-        form.BtnSave.PerformClick()
-        Return form
-    End Function
-
     <Fact>
     Public Sub SubmitStoresTheRowsAndClearsTheForm()
         Dim form = SavedCount()

@@ -65,6 +65,20 @@ Public Module UI
     End Function
 
     ''' <summary>
+    ''' Scans an FG and an MC2D label in A01 and saves the list to a new folder.
+    ''' </summary>
+    Public Function SavedCount() As Form1
+        Dim form = StartCount()
+        Scan(form, "00050120P001234")
+        Scan(form, "MAT2D;M-100;x;x;x;x;12;340")
+        form.SaveFileDialog1.InitialDirectory = NewFolder()
+        Answer("Save")
+        Answer("OK")
+        form.BtnSave.PerformClick()
+        Return form
+    End Function
+
+    ''' <summary>
     ''' Types a label into the scan box and presses Enter.
     ''' </summary>
     Public Sub Scan(ByVal form As Form1, ByVal label As String)
