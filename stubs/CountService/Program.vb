@@ -44,8 +44,7 @@ Public Module Program
             Case "CH_ST_GetStockArea"
                 WriteTable(writer, "CH_ST_GetStockAreaResult", Data.Tables("CS_ST_AREA"))
             Case "CH_ST_Submit"
-                Dim serializer As New XmlSerializer(GetType(DataTable), New XmlRootAttribute("dt") With {.Namespace = Ns})
-                Dim dt As DataTable = serializer.Deserialize(New XmlNodeReader(operation("dt", Ns)))
+                Dim dt As DataTable = TableSerializer("dt").Deserialize(New XmlNodeReader(operation("dt", Ns)))
                 Dim errorMsg As String = Submit(dt, operation("Round", Ns).InnerText, operation("UserID", Ns).InnerText)
                 writer.WriteElementString("CH_ST_SubmitResult", Ns, (errorMsg = "").ToString.ToLower)
                 writer.WriteElementString("ErrorMsg", Ns, errorMsg)
@@ -56,9 +55,15 @@ Public Module Program
     End Sub
 
     Private Sub WriteTable(ByVal writer As XmlWriter, ByVal name As String, ByVal table As DataTable)
-        Dim serializer As New XmlSerializer(GetType(DataTable), New XmlRootAttribute(name) With {.Namespace = Ns})
-        serializer.Serialize(writer, table.Copy())
+        TableSerializer(name).Serialize(writer, table.Copy())
     End Sub
+
+    ''' <summary>
+    ''' Reads or writes a DataTable in the element given, as the program's SOAP client does.
+    ''' </summary>
+    Private Function TableSerializer(ByVal element As String) As XmlSerializer
+        Return New XmlSerializer(GetType(DataTable), New XmlRootAttribute(element) With {.Namespace = Ns})
+    End Function
 
     ''' <summary>
     ''' Stores the rows and returns "", or returns the reason that they were refused.
