@@ -101,7 +101,7 @@ Public Class Form1
             End If
         Next
     End Sub
-    Private Sub SaveXML()
+    Private Function SaveXML() As Boolean
         ' Time parts are not zero-padded: 09:05:03 gives "953".
         Dim DateTimeStr As String = CboSTArea.Text & "-" & Date.Now.ToString("yyyyMMdd") & "-" & Date.Now.Hour.ToString & Date.Now.Minute.ToString & Date.Now.Second.ToString & ".xml"
         SaveFileDialog1.FileName = DateTimeStr
@@ -116,11 +116,12 @@ Public Class Form1
                 MsgBox("Save File Completed")
                 ' Submit stays disabled until a save succeeds; ClearForm disables it again.
                 BtnSubmit.Enabled = True
+                SaveXML = True
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
         End If
-    End Sub
+    End Function
     Private Sub ClearForm()
         DT_ScanMatNo.Clear()
         CboSTArea.SelectedIndex = 0
@@ -150,8 +151,8 @@ Public Class Form1
     End Function
     Private Function IsMcFG(ByVal ScanData As String) As String
         ' Characters 8 and 9 decide first: any P, T or S there, or one of the two-letter codes,
-        ' makes the label FG. Strings shorter than 9 return "unknow" and are rejected by DoCheck.
-        If ScanData.Length < 9 Then
+        ' makes the label FG. Strings shorter than 10 return "unknow" and are rejected by DoCheck.
+        If ScanData.Length < 10 Then
             Return "unknow"
         ElseIf (ScanData.Substring(8, 2).IndexOf("P") > -1 Or ScanData.Substring(8, 2).IndexOf("T") > -1 Or ScanData.Substring(8, 2).IndexOf("S") > -1 Or _
                 ScanData.Substring(8, 2).IndexOf("DA") > -1 Or ScanData.Substring(8, 2).IndexOf("DB") > -1 Or ScanData.Substring(8, 2).IndexOf("DK") > _
@@ -387,9 +388,13 @@ Public Class Form1
             Exit Sub
         End If
         If DT_ScanMatNo.Rows.Count > 0 Then
+            Dim NewIndex As Integer = CboSTArea.SelectedIndex
             Select Case MessageBox.Show("After change ST-Area, Data will be reset. Do you want to Save Data before reset?", "Warning", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Information, MessageBoxDefaultButton.Button3)
                 Case DialogResult.Yes
-                    SaveXML()
+                    If Not SaveXML() Then
+                        CboSTArea.SelectedIndex = CboSTArea.Tag
+                        Exit Sub
+                    End If
                     ClearForm()
                 Case DialogResult.No
                     ClearForm()
@@ -397,6 +402,8 @@ Public Class Form1
                     CboSTArea.SelectedIndex = CboSTArea.Tag
                     Exit Sub
             End Select
+            ' ClearForm blanks the area; the one just picked is kept.
+            CboSTArea.SelectedIndex = NewIndex
         End If
         CboSTArea.Tag = CboSTArea.SelectedIndex
     End Sub

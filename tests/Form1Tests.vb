@@ -103,6 +103,12 @@ Public Class Form1Tests
 
         form.CboSTArea.SelectedIndex = 1
         Scan(form, "00050120P001234")
+        Answer("Yes")
+        Answer("Cancel")
+        form.CboSTArea.SelectedIndex = 3
+        Assert.Equal(1, form.CboSTArea.SelectedIndex)
+        Assert.Equal(1, Rows(form).Count)
+
         form.SaveFileDialog1.InitialDirectory = NewFolder()
         Answer("Yes")
         Answer("Save")
@@ -111,7 +117,7 @@ Public Class Form1Tests
         Assert.Equal("Save File Completed", Said.Last())
         Assert.Single(IO.Directory.GetFiles(form.SaveFileDialog1.InitialDirectory))
         Assert.Equal(0, Rows(form).Count)
-        Assert.Equal(3, Said.Where(Function(s) s.StartsWith("After change ST-Area, Data will be reset.")).Count())
+        Assert.Equal(4, Said.Where(Function(s) s.StartsWith("After change ST-Area, Data will be reset.")).Count())
         form.Close()
     End Sub
 
