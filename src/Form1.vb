@@ -159,11 +159,11 @@ Public Class Form1
                 -1 Or ScanData.Substring(8, 2).IndexOf("DE") > -1 Or ScanData.Substring(8, 2).IndexOf("DN") > -1) Then
             Return "FG"
         Else
-            Dim strSparateChar As String = "-+=*#$_@"
+            Dim strSeparateChar As String = "-+=*#$_@"
             Dim FirstIndex As Integer = -1
             Dim LastIndex As Integer = -1
-            FirstIndex = ScanData.IndexOfAny(strSparateChar)
-            LastIndex = ScanData.LastIndexOfAny(strSparateChar)
+            FirstIndex = ScanData.IndexOfAny(strSeparateChar)
+            LastIndex = ScanData.LastIndexOfAny(strSeparateChar)
 
             ' With no separator both indexes are -1, and with one separator they are equal, so
             ' both cases count as FG. "A-B-C" gives 1 and 3, so it is MC.
