@@ -238,11 +238,11 @@ Public Class Form1
                 ' Qty is always chars 0-3. Weight starts at 4 and is 5 chars for MC and 4 for FG,
                 ' and the material is the rest of the string. MC "0010"+"00250"+"AB12" gives Qty
                 ' 10, Wt 250, MatNo "AB12".
-                Dim MatMCposition As Integer = IIf(Tag = "MC", 9, 8)
-                Dim MatFGposition As Integer = IIf(Tag = "MC", 5, 4)
-                MatNo = ScanData.Substring(MatMCposition, ScanData.Length - MatMCposition)
+                Dim MatNoPosition As Integer = IIf(Tag = "MC", 9, 8)
+                Dim WtLength As Integer = IIf(Tag = "MC", 5, 4)
+                MatNo = ScanData.Substring(MatNoPosition, ScanData.Length - MatNoPosition)
                 Qty = Val(ScanData.Substring(0, 4))
-                Wt = Val(ScanData.Substring(4, MatFGposition))
+                Wt = Val(ScanData.Substring(4, WtLength))
             Else
                 ShowError("Unknow Label Type.")
                 Exit Sub
