@@ -28,7 +28,7 @@ Public Class Form1
 
     Private Sub GetUserList()
         Try
-            Dim dt_user As New DataTable
+            Dim dt_user As DataTable
             Dim row As DataRow
             dt_user = WCFclient.GetUser
             For Each row In dt_user.Rows
